@@ -30,7 +30,7 @@ Public Class Form1
             Catch ex As Exception
                 ' 例外が発生した時の処理
                 MessageBox.Show(ex.Message, "エラー")
-                BT_POW.Image = System.Drawing.Image.FromFile(Application.StartupPath & "\images\power_off.gif")
+                BT_POW.Image = System.Drawing.Image.FromFile(Application.StartupPath & "/images/power_off.gif")
                 Timer3.Enabled = False
                 Exit Sub
             End Try
@@ -38,7 +38,7 @@ Public Class Form1
         Else
             '' SerialPort1を閉じる
             If SerialPort1.IsOpen = True Then
-                BT_POW.Image = System.Drawing.Image.FromFile(Application.StartupPath & "\images\power_off.gif")
+                BT_POW.Image = System.Drawing.Image.FromFile(Application.StartupPath & "/images/power_off.gif")
                 Try
                     SerialPort1.Close()      ' COMポート切断
                     ' STOP1 and STOP2 run after Close, so the TX_Data call inside STOP2 sends
@@ -117,7 +117,7 @@ Public Class Form1
 
         ElseIf K = 20 Then
             Timer3.Enabled = False
-            BT_POW.Image = System.Drawing.Image.FromFile(Application.StartupPath & "\images\power_off.gif")
+            BT_POW.Image = System.Drawing.Image.FromFile(Application.StartupPath & "/images/power_off.gif")
             '' SerialPort1を閉じる
             Try
                 SerialPort1.Close()      ' COMポート切断
@@ -129,7 +129,7 @@ Public Class Form1
 
         Else
             If Lb_K2.Text = "Y" Then
-                BT_POW.Image = System.Drawing.Image.FromFile(Application.StartupPath & "\images\power_on.gif")
+                BT_POW.Image = System.Drawing.Image.FromFile(Application.StartupPath & "/images/power_on.gif")
                 Timer3.Enabled = False
             End If
         End If
@@ -138,32 +138,32 @@ Public Class Form1
 
     Private Sub Form1_Load(sender As Object, e As EventArgs) Handles MyBase.Load
 
-        PB_S1.Image = System.Drawing.Image.FromFile(Application.StartupPath & "\images\B_r_ON2.gif")
-        PB_S2.Image = System.Drawing.Image.FromFile(Application.StartupPath & "\images\B_r_OFF.gif")
-        PB_S3.Image = System.Drawing.Image.FromFile(Application.StartupPath & "\images\B_b_OFF.gif")
-        PB_S4.Image = System.Drawing.Image.FromFile(Application.StartupPath & "\images\B_b_OFF.gif")
-        PB_S5.Image = System.Drawing.Image.FromFile(Application.StartupPath & "\images\B_b_OFF.gif")
-        PB_001.Image = System.Drawing.Image.FromFile(Application.StartupPath & "\images\sp1.gif")
-        PB_002.Image = System.Drawing.Image.FromFile(Application.StartupPath & "\images\sp1.gif")
-        PB_003.Image = System.Drawing.Image.FromFile(Application.StartupPath & "\images\sp1.gif")
-        PB_004.Image = System.Drawing.Image.FromFile(Application.StartupPath & "\images\sp1.gif")
-        PB_005.Image = System.Drawing.Image.FromFile(Application.StartupPath & "\images\sp1.gif")
-        PB_006.Image = System.Drawing.Image.FromFile(Application.StartupPath & "\images\sp1.gif")
-        PB_007.Image = System.Drawing.Image.FromFile(Application.StartupPath & "\images\sp2.gif")
+        PB_S1.Image = System.Drawing.Image.FromFile(Application.StartupPath & "/images/B_r_ON2.gif")
+        PB_S2.Image = System.Drawing.Image.FromFile(Application.StartupPath & "/images/B_r_OFF.gif")
+        PB_S3.Image = System.Drawing.Image.FromFile(Application.StartupPath & "/images/B_b_OFF.gif")
+        PB_S4.Image = System.Drawing.Image.FromFile(Application.StartupPath & "/images/B_b_OFF.gif")
+        PB_S5.Image = System.Drawing.Image.FromFile(Application.StartupPath & "/images/B_b_OFF.gif")
+        PB_001.Image = System.Drawing.Image.FromFile(Application.StartupPath & "/images/sp1.gif")
+        PB_002.Image = System.Drawing.Image.FromFile(Application.StartupPath & "/images/sp1.gif")
+        PB_003.Image = System.Drawing.Image.FromFile(Application.StartupPath & "/images/sp1.gif")
+        PB_004.Image = System.Drawing.Image.FromFile(Application.StartupPath & "/images/sp1.gif")
+        PB_005.Image = System.Drawing.Image.FromFile(Application.StartupPath & "/images/sp1.gif")
+        PB_006.Image = System.Drawing.Image.FromFile(Application.StartupPath & "/images/sp1.gif")
+        PB_007.Image = System.Drawing.Image.FromFile(Application.StartupPath & "/images/sp2.gif")
 
-        PB_T1.Image = System.Drawing.Image.FromFile(Application.StartupPath & "\images\B_b_OFF.gif")
-        PB_T2.Image = System.Drawing.Image.FromFile(Application.StartupPath & "\images\B_b_OFF.gif")
-        PB_T3.Image = System.Drawing.Image.FromFile(Application.StartupPath & "\images\B_r_ON2.gif")
-        PB_020.Image = System.Drawing.Image.FromFile(Application.StartupPath & "\images\sp1.gif")
-        PB_021.Image = System.Drawing.Image.FromFile(Application.StartupPath & "\images\sp1.gif")
-        PB_022.Image = System.Drawing.Image.FromFile(Application.StartupPath & "\images\sp1.gif")
-        PB_023.Image = System.Drawing.Image.FromFile(Application.StartupPath & "\images\sp1.gif")
-        PB_024.Image = System.Drawing.Image.FromFile(Application.StartupPath & "\images\sp3.gif")
+        PB_T1.Image = System.Drawing.Image.FromFile(Application.StartupPath & "/images/B_b_OFF.gif")
+        PB_T2.Image = System.Drawing.Image.FromFile(Application.StartupPath & "/images/B_b_OFF.gif")
+        PB_T3.Image = System.Drawing.Image.FromFile(Application.StartupPath & "/images/B_r_ON2.gif")
+        PB_020.Image = System.Drawing.Image.FromFile(Application.StartupPath & "/images/sp1.gif")
+        PB_021.Image = System.Drawing.Image.FromFile(Application.StartupPath & "/images/sp1.gif")
+        PB_022.Image = System.Drawing.Image.FromFile(Application.StartupPath & "/images/sp1.gif")
+        PB_023.Image = System.Drawing.Image.FromFile(Application.StartupPath & "/images/sp1.gif")
+        PB_024.Image = System.Drawing.Image.FromFile(Application.StartupPath & "/images/sp3.gif")
 
-        BT_POW.Image = System.Drawing.Image.FromFile(Application.StartupPath & "\images\power_off.gif")
+        BT_POW.Image = System.Drawing.Image.FromFile(Application.StartupPath & "/images/power_off.gif")
 
         'タイトバー カメラマークリセット
-        Pb_FR1.Image = System.Drawing.Image.FromFile(Application.StartupPath & "\images\k01_OFF.gif")
+        Pb_FR1.Image = System.Drawing.Image.FromFile(Application.StartupPath & "/images/k01_OFF.gif")
 
         ' These are the default stage powers and durations. A duration of 30 means 30 Timer2
         ' ticks, about 2.1 s. L001 = 0 keeps the speed buttons inactive until a direction is
@@ -183,11 +183,11 @@ Public Class Form1
     End Sub
 
     Private Sub Bt_s1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Bt_s1.Click
-        PB_S1.Image = System.Drawing.Image.FromFile(Application.StartupPath & "\images\B_r_ON2.gif")
-        PB_S2.Image = System.Drawing.Image.FromFile(Application.StartupPath & "\images\B_r_OFF.gif")
-        PB_S3.Image = System.Drawing.Image.FromFile(Application.StartupPath & "\images\B_b_OFF.gif")
-        PB_S4.Image = System.Drawing.Image.FromFile(Application.StartupPath & "\images\B_b_OFF.gif")
-        PB_S5.Image = System.Drawing.Image.FromFile(Application.StartupPath & "\images\B_b_OFF.gif")
+        PB_S1.Image = System.Drawing.Image.FromFile(Application.StartupPath & "/images/B_r_ON2.gif")
+        PB_S2.Image = System.Drawing.Image.FromFile(Application.StartupPath & "/images/B_r_OFF.gif")
+        PB_S3.Image = System.Drawing.Image.FromFile(Application.StartupPath & "/images/B_b_OFF.gif")
+        PB_S4.Image = System.Drawing.Image.FromFile(Application.StartupPath & "/images/B_b_OFF.gif")
+        PB_S5.Image = System.Drawing.Image.FromFile(Application.StartupPath & "/images/B_b_OFF.gif")
         TBar1.Value = 0
     End Sub
 
@@ -199,11 +199,11 @@ Public Class Form1
                 ' Catch. A negative value passes this check, but TBar1.Value rejects anything
                 ' below its Minimum of 0, which lands in the same Catch.
                 If Tx_s2.Text <= 100 Then
-                    PB_S1.Image = System.Drawing.Image.FromFile(Application.StartupPath & "\images\B_r_OFF.gif")
-                    PB_S2.Image = System.Drawing.Image.FromFile(Application.StartupPath & "\images\B_r_ON2.gif")
-                    PB_S3.Image = System.Drawing.Image.FromFile(Application.StartupPath & "\images\B_b_OFF.gif")
-                    PB_S4.Image = System.Drawing.Image.FromFile(Application.StartupPath & "\images\B_b_OFF.gif")
-                    PB_S5.Image = System.Drawing.Image.FromFile(Application.StartupPath & "\images\B_b_OFF.gif")
+                    PB_S1.Image = System.Drawing.Image.FromFile(Application.StartupPath & "/images/B_r_OFF.gif")
+                    PB_S2.Image = System.Drawing.Image.FromFile(Application.StartupPath & "/images/B_r_ON2.gif")
+                    PB_S3.Image = System.Drawing.Image.FromFile(Application.StartupPath & "/images/B_b_OFF.gif")
+                    PB_S4.Image = System.Drawing.Image.FromFile(Application.StartupPath & "/images/B_b_OFF.gif")
+                    PB_S5.Image = System.Drawing.Image.FromFile(Application.StartupPath & "/images/B_b_OFF.gif")
                     TBar1.Value = CInt(Tx_s2.Text)
                 Else
                     MessageBox.Show(" 半角で 0～100 までの値を入力して下さい", "入力エラー")
@@ -218,11 +218,11 @@ Public Class Form1
         If L001.Text = 1 Then
             Try
                 If Tx_s3.Text <= 100 Then
-                    PB_S1.Image = System.Drawing.Image.FromFile(Application.StartupPath & "\images\B_r_OFF.gif")
-                    PB_S2.Image = System.Drawing.Image.FromFile(Application.StartupPath & "\images\B_r_OFF.gif")
-                    PB_S3.Image = System.Drawing.Image.FromFile(Application.StartupPath & "\images\B_b_ON.gif")
-                    PB_S4.Image = System.Drawing.Image.FromFile(Application.StartupPath & "\images\B_b_OFF.gif")
-                    PB_S5.Image = System.Drawing.Image.FromFile(Application.StartupPath & "\images\B_b_OFF.gif")
+                    PB_S1.Image = System.Drawing.Image.FromFile(Application.StartupPath & "/images/B_r_OFF.gif")
+                    PB_S2.Image = System.Drawing.Image.FromFile(Application.StartupPath & "/images/B_r_OFF.gif")
+                    PB_S3.Image = System.Drawing.Image.FromFile(Application.StartupPath & "/images/B_b_ON.gif")
+                    PB_S4.Image = System.Drawing.Image.FromFile(Application.StartupPath & "/images/B_b_OFF.gif")
+                    PB_S5.Image = System.Drawing.Image.FromFile(Application.StartupPath & "/images/B_b_OFF.gif")
                     TBar1.Value = CInt(Tx_s3.Text)
                 Else
                     MessageBox.Show(" 半角で 0～100 までの値を入力して下さい", "入力エラー")
@@ -237,11 +237,11 @@ Public Class Form1
         If L001.Text = 1 Then
             Try
                 If Tx_s4.Text <= 100 Then
-                    PB_S1.Image = System.Drawing.Image.FromFile(Application.StartupPath & "\images\B_r_OFF.gif")
-                    PB_S2.Image = System.Drawing.Image.FromFile(Application.StartupPath & "\images\B_r_OFF.gif")
-                    PB_S3.Image = System.Drawing.Image.FromFile(Application.StartupPath & "\images\B_b_OFF.gif")
-                    PB_S4.Image = System.Drawing.Image.FromFile(Application.StartupPath & "\images\B_b_ON.gif")
-                    PB_S5.Image = System.Drawing.Image.FromFile(Application.StartupPath & "\images\B_b_OFF.gif")
+                    PB_S1.Image = System.Drawing.Image.FromFile(Application.StartupPath & "/images/B_r_OFF.gif")
+                    PB_S2.Image = System.Drawing.Image.FromFile(Application.StartupPath & "/images/B_r_OFF.gif")
+                    PB_S3.Image = System.Drawing.Image.FromFile(Application.StartupPath & "/images/B_b_OFF.gif")
+                    PB_S4.Image = System.Drawing.Image.FromFile(Application.StartupPath & "/images/B_b_ON.gif")
+                    PB_S5.Image = System.Drawing.Image.FromFile(Application.StartupPath & "/images/B_b_OFF.gif")
                     TBar1.Value = CInt(Tx_s4.Text)
                 Else
                     MessageBox.Show(" 半角で 0～100 までの値を入力して下さい", "入力エラー")
@@ -256,11 +256,11 @@ Public Class Form1
         If L001.Text = 1 Then
             Try
                 If Tx_s5.Text <= 100 Then
-                    PB_S1.Image = System.Drawing.Image.FromFile(Application.StartupPath & "\images\B_r_OFF.gif")
-                    PB_S2.Image = System.Drawing.Image.FromFile(Application.StartupPath & "\images\B_r_OFF.gif")
-                    PB_S3.Image = System.Drawing.Image.FromFile(Application.StartupPath & "\images\B_b_OFF.gif")
-                    PB_S4.Image = System.Drawing.Image.FromFile(Application.StartupPath & "\images\B_b_OFF.gif")
-                    PB_S5.Image = System.Drawing.Image.FromFile(Application.StartupPath & "\images\B_b_ON.gif")
+                    PB_S1.Image = System.Drawing.Image.FromFile(Application.StartupPath & "/images/B_r_OFF.gif")
+                    PB_S2.Image = System.Drawing.Image.FromFile(Application.StartupPath & "/images/B_r_OFF.gif")
+                    PB_S3.Image = System.Drawing.Image.FromFile(Application.StartupPath & "/images/B_b_OFF.gif")
+                    PB_S4.Image = System.Drawing.Image.FromFile(Application.StartupPath & "/images/B_b_OFF.gif")
+                    PB_S5.Image = System.Drawing.Image.FromFile(Application.StartupPath & "/images/B_b_ON.gif")
                     TBar1.Value = CInt(Tx_s5.Text)
                 Else
                     MessageBox.Show(" 半角で 0～100 までの値を入力して下さい", "入力エラー")
@@ -280,9 +280,9 @@ Public Class Form1
             TBar1.Enabled = True
             L001.Text = 1
             Lb_STOP_F.Text = "N"
-            PB_T1.Image = System.Drawing.Image.FromFile(Application.StartupPath & "\images\B_b_ON.gif")
-            PB_T2.Image = System.Drawing.Image.FromFile(Application.StartupPath & "\images\B_b_OFF.gif")
-            PB_T3.Image = System.Drawing.Image.FromFile(Application.StartupPath & "\images\B_r_OFF.gif")
+            PB_T1.Image = System.Drawing.Image.FromFile(Application.StartupPath & "/images/B_b_ON.gif")
+            PB_T2.Image = System.Drawing.Image.FromFile(Application.StartupPath & "/images/B_b_OFF.gif")
+            PB_T3.Image = System.Drawing.Image.FromFile(Application.StartupPath & "/images/B_r_OFF.gif")
             D2_0.Text = 0
             D2_F.Text = "Y"
         Else
@@ -296,9 +296,9 @@ Public Class Form1
             TBar1.Enabled = True
             L001.Text = 1
             Lb_STOP_F.Text = "N"
-            PB_T1.Image = System.Drawing.Image.FromFile(Application.StartupPath & "\images\B_b_OFF.gif")
-            PB_T2.Image = System.Drawing.Image.FromFile(Application.StartupPath & "\images\B_b_ON.gif")
-            PB_T3.Image = System.Drawing.Image.FromFile(Application.StartupPath & "\images\B_r_OFF.gif")
+            PB_T1.Image = System.Drawing.Image.FromFile(Application.StartupPath & "/images/B_b_OFF.gif")
+            PB_T2.Image = System.Drawing.Image.FromFile(Application.StartupPath & "/images/B_b_ON.gif")
+            PB_T3.Image = System.Drawing.Image.FromFile(Application.StartupPath & "/images/B_r_OFF.gif")
             D2_0.Text = 1
             D2_F.Text = "Y"
         Else
@@ -319,15 +319,15 @@ Public Class Form1
         L001.Text = 0
         D2_0.Text = 0  ' 手動運転変更後
         Lb_STOP_F.Text = "Y"
-        PB_S1.Image = System.Drawing.Image.FromFile(Application.StartupPath & "\images\B_r_ON2.gif")
-        PB_S2.Image = System.Drawing.Image.FromFile(Application.StartupPath & "\images\B_r_OFF.gif")
-        PB_S3.Image = System.Drawing.Image.FromFile(Application.StartupPath & "\images\B_b_OFF.gif")
-        PB_S4.Image = System.Drawing.Image.FromFile(Application.StartupPath & "\images\B_b_OFF.gif")
-        PB_S5.Image = System.Drawing.Image.FromFile(Application.StartupPath & "\images\B_b_OFF.gif")
+        PB_S1.Image = System.Drawing.Image.FromFile(Application.StartupPath & "/images/B_r_ON2.gif")
+        PB_S2.Image = System.Drawing.Image.FromFile(Application.StartupPath & "/images/B_r_OFF.gif")
+        PB_S3.Image = System.Drawing.Image.FromFile(Application.StartupPath & "/images/B_b_OFF.gif")
+        PB_S4.Image = System.Drawing.Image.FromFile(Application.StartupPath & "/images/B_b_OFF.gif")
+        PB_S5.Image = System.Drawing.Image.FromFile(Application.StartupPath & "/images/B_b_OFF.gif")
         TBar1.Value = 0
-        PB_T1.Image = System.Drawing.Image.FromFile(Application.StartupPath & "\images\B_b_OFF.gif")
-        PB_T2.Image = System.Drawing.Image.FromFile(Application.StartupPath & "\images\B_b_OFF.gif")
-        PB_T3.Image = System.Drawing.Image.FromFile(Application.StartupPath & "\images\B_r_ON2.gif")
+        PB_T1.Image = System.Drawing.Image.FromFile(Application.StartupPath & "/images/B_b_OFF.gif")
+        PB_T2.Image = System.Drawing.Image.FromFile(Application.StartupPath & "/images/B_b_OFF.gif")
+        PB_T3.Image = System.Drawing.Image.FromFile(Application.StartupPath & "/images/B_r_ON2.gif")
     End Sub
 
     'STOP2 自動停止（ボタン）Ver2   ** 0配列変更 (Tx_Dataあり)  **
@@ -343,6 +343,7 @@ Public Class Form1
         Pb_2.BackColor = Color.FromArgb(255, 210, 210)
         Pb_3.BackColor = Color.FromArgb(255, 210, 210)
         Pb_4.BackColor = Color.FromArgb(255, 210, 210)
+        Pb_5.BackColor = Color.FromArgb(255, 210, 210)
         Pb_F.BackColor = Color.FromArgb(255, 210, 210)
         Pb_R.BackColor = Color.FromArgb(255, 210, 210)
     End Sub
@@ -403,6 +404,7 @@ Public Class Form1
                 Pb_2.BackColor = Color.FromArgb(255, 210, 210)
                 Pb_3.BackColor = Color.FromArgb(255, 210, 210)
                 Pb_4.BackColor = Color.FromArgb(255, 210, 210)
+                Pb_5.BackColor = Color.FromArgb(255, 210, 210)
                 Pb_F.BackColor = Color.FromArgb(255, 210, 210)
                 Pb_R.BackColor = Color.FromArgb(255, 210, 210)
             End If
@@ -797,7 +799,7 @@ Public Class Form1
         ' value is only shown in Lb_DataM.
         If SP1Data2 = 200 Then
             Lb_FR1.Text = "Y"
-            Pb_FR1.Image = System.Drawing.Image.FromFile(Application.StartupPath & "\images\k01_ON.gif")
+            Pb_FR1.Image = System.Drawing.Image.FromFile(Application.StartupPath & "/images/k01_ON.gif")
 
             ' With auto-stop on, a detection during stage i, j or k jumps straight to idle stage m
             ' and cuts the reverse leg short. Other stages ignore it here, and stage l reads
@@ -820,7 +822,7 @@ Public Class Form1
 
         ElseIf SP1Data2 = 190 Then
             Lb_FR1.Text = "N"
-            Pb_FR1.Image = System.Drawing.Image.FromFile(Application.StartupPath & "\images\k01_OFF.gif")
+            Pb_FR1.Image = System.Drawing.Image.FromFile(Application.StartupPath & "/images/k01_OFF.gif")
         ElseIf SP1Data2 = 180 Then
             Lb_K2.Text = "Y"
         End If
