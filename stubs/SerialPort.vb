@@ -1,11 +1,13 @@
 ' Stand-in for System.IO.Ports.SerialPort, compiled into the program on builds off Windows only (see
 ' src/WindowsApplication1.vbproj); a Windows build keeps the framework's class. Mono's own class never
 ' raises DataReceived and cannot open a pseudo-terminal. This one opens the device named by PortName as
-' a file and raises DataReceived from a background thread when bytes arrive. It has only the members
-' Form1 calls; BaudRate and Parity are kept but not applied, as a pseudo-terminal has no line settings.
+' a file and raises DataReceived from a background thread when bytes arrive; like the real one, it is
+' closed when the form's components are disposed. It has only the members Form1 calls; BaudRate and
+' Parity are kept but not applied, as a pseudo-terminal has no line settings.
 Namespace Global.System.IO.Ports
 
     Public Class SerialPort
+        Inherits ComponentModel.Component
         Private stream As FileStream
         Private ReadOnly received As New Collections.Generic.Queue(Of Byte)
         Private ReadOnly gate As New Object
@@ -13,6 +15,12 @@ Namespace Global.System.IO.Ports
         Public Event DataReceived As SerialDataReceivedEventHandler
 
         Public Sub New(container As ComponentModel.IContainer)
+            container.Add(Me)
+        End Sub
+
+        Protected Overrides Sub Dispose(disposing As Boolean)
+            Close()
+            MyBase.Dispose(disposing)
         End Sub
 
         Public Property PortName As String
