@@ -35,8 +35,9 @@ Public Class FormTests
         Dim frames As String() = board.Frames()
         Do
             Threading.Thread.Sleep(300)
-            If board.Frames().Length = frames.Length Then Return frames
-            frames = board.Frames()
+            Dim latest As String() = board.Frames()
+            If latest.Length = frames.Length Then Return latest
+            frames = latest
         Loop
     End Function
 
