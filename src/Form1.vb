@@ -272,11 +272,11 @@ Public Class Form1
     End Sub
 
     Private Sub Bt_F_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Bt_F.Click
-        Timer1.Enabled = True
         ' Manual direction is refused while the auto run is on. L001 = 1 unlocks the speed
         ' buttons, and Lb_STOP_F = "N" blocks the auto run until STOP is pressed. D2_0 is 0 here
         ' and 1 in Bt_R.
         If Lb_z1.Text = "N" Then
+            Timer1.Enabled = True
             TBar1.Enabled = True
             L001.Text = 1
             Lb_STOP_F.Text = "N"
@@ -291,8 +291,8 @@ Public Class Form1
     End Sub
 
     Private Sub Bt_R_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Bt_R.Click
-        Timer1.Enabled = True
         If Lb_z1.Text = "N" Then
+            Timer1.Enabled = True
             TBar1.Enabled = True
             L001.Text = 1
             Lb_STOP_F.Text = "N"

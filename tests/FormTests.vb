@@ -196,7 +196,10 @@ Public Class FormTests
             Assert.False(form.Timer2.Enabled)
             form.Tx_z2.Text = "30"
             form.Bt_zidou.PerformClick()
-            Assert.Equal("エラー: 自動運転を「停止」して下さい", Dismiss(Sub() form.Bt_F.PerformClick()))
+            For Each direction In {form.Bt_F, form.Bt_R}
+                Assert.Equal("エラー: 自動運転を「停止」して下さい", Dismiss(Sub() direction.PerformClick()))
+                Assert.False(form.Timer1.Enabled)
+            Next
             form.Bt_zidou.PerformClick()
             form.Bt_F.PerformClick()
             Assert.Equal("入力エラー: 「停止」ボタンを押して下さい", Dismiss(Sub() form.Bt_zidou.PerformClick()))
