@@ -314,10 +314,11 @@ Public Class Form1
     Private Sub STOP1()
         ' Manual stop. It sets power to 0, locks the slider, disables the speed buttons through
         ' L001 = 0, and sets Lb_STOP_F to "Y", which allows the auto run to start. It leaves both
-        ' timers as they are, so a running Timer1 now sends power 0.
+        ' timers as they are, so a running Timer1 now sends power 0. During an auto run the
+        ' direction is the run's, so it is kept.
         TBar1.Enabled = False
         L001.Text = 0
-        D2_0.Text = 0  ' 手動運転変更後
+        If Lb_z1.Text = "N" Then D2_0.Text = 0 ' 手動運転変更後
         Lb_STOP_F.Text = "Y"
         PB_S1.Image = System.Drawing.Image.FromFile(Application.StartupPath & "/images/B_r_ON2.gif")
         PB_S2.Image = System.Drawing.Image.FromFile(Application.StartupPath & "/images/B_r_OFF.gif")
@@ -417,22 +418,23 @@ Public Class Form1
     ''' Sends one {&amp;HFA, power, direction} frame per stage. Lb_z_Data is a once-only latch. "N"
     ''' allows one send, after which it becomes "Y" and later ticks of the same stage send nothing.
     ''' Each stage change sets it back to "N". With the port closed it still latches to "Y", while a
-    ''' failed Write leaves "N" so the next tick tries again.
+    ''' failed Write, or a speed that is not a number from 0 to 255, leaves "N" so the next tick
+    ''' tries again.
     ''' </summary>
     Private Sub Tx_Data()
         If Lb_z_Data.Text = "N" Then
             If SerialPort1.IsOpen = True Then
 
-                Dim D_REF2 As Byte = Lb_z_Data2.Text
-                Dim D1(7) As Byte
-                D1(0) = D2_0.Text
-
-                Dim D2 As Byte
-                Dim M As String
-                M = "0000000" & D1(0)
-                D2 = Convert.ToUInt32(M, 2)
-
                 Try
+                    Dim D_REF2 As Byte = Lb_z_Data2.Text
+                    Dim D1(7) As Byte
+                    D1(0) = D2_0.Text
+
+                    Dim D2 As Byte
+                    Dim M As String
+                    M = "0000000" & D1(0)
+                    D2 = Convert.ToUInt32(M, 2)
+
                     SerialPort1.Parity = Parity.None
                     Dim TxMsg() As Byte = {&HFA, D_REF2, D2}
                     Dim offset As Integer = 0
@@ -745,7 +747,7 @@ Public Class Form1
                 Lb_z2.Text = "a"
                 Lb_z_Data.Text = "N"
                 Dim Oc As Integer
-                Oc = TextBox2.Text                               'カウンタ
+                Oc = Val(TextBox2.Text)                         'カウンタ
                 Oc = Oc + 1
                 TextBox2.Text = Oc
             Else
@@ -756,7 +758,7 @@ Public Class Form1
                     Lb_z_time1.Text = 0
                     Lb_z_Data.Text = "N"      ' 0のときのデータの再セット
                     Dim Or1 As Integer
-                    Or1 = TextBox2.Text                          'カウンタ
+                    Or1 = Val(TextBox2.Text)                    'カウンタ
                     Or1 = Or1 + 1
                     TextBox2.Text = Or1
                 End If

@@ -169,14 +169,19 @@ Public Class FormTests
     Public Sub AutoRunSendsOneFramePerStageAndCountsCycles()
         Using form As Form1 = Open()
             Dim firstCycle = {"30 0", "65 0", "30 0", "10 0", "0 0", "10 1", "30 1", "65 1", "30 1", "10 1"}
+            form.TextBox2.Text = ""
             Assert.Equal(firstCycle.Concat({"0 1", "10 0"}).Concat(firstCycle), TwoCycles(form, "1"))
             form.Button1.PerformClick()
             Assert.Equal("0", form.TextBox2.Text)
             Pump(Function() form.Lb_z2.Text = "k")
+            form.Bt_STOP.PerformClick()
             form.Bt_zidou.PerformClick()
             Assert.False(form.Timer2.Enabled)
             Assert.All({form.Pb_1, form.Pb_2, form.Pb_3, form.Pb_4, form.Pb_5}, Sub(lamp) Assert.Equal(Color.FromArgb(255, 210, 210), lamp.BackColor))
             Pump(Function() board.Frames().Last() = "0 1")
+            form.Tx_s3.Text = "abc"
+            form.Bt_zidou.PerformClick()
+            Pump(Function() board.Frames().Last() = "65 0")
         End Using
     End Sub
 
