@@ -51,6 +51,7 @@ Public Class Form1
                 End Try
                 ' This must come after STOP2, which turns Timer1 back on.
                 Timer1.Enabled = False
+                Timer3.Enabled = False
             End If
         End If
     End Sub
@@ -367,13 +368,14 @@ Public Class Form1
                     Tx_z = Tx_z3.Text
                     Tx_z = Tx_z4.Text
                     Tx_z = Tx_z5.Text
-                    ' Durations are copied into labels at start. Editing Tx_z1 to Tx_z5 during a
-                    ' run has no effect until the next start.
-                    Lb_z_S.Text = Tx_z1.Text
-                    Lb_z_N.Text = Tx_z2.Text
-                    Lb_z_L.Text = Tx_z3.Text
-                    Lb_z_H1.Text = Tx_z4.Text
-                    Lb_z_H2.Text = Tx_z5.Text
+                    ' Durations are copied into labels at start, as whole ticks; a negative one
+                    ' throws into the Catch. Editing Tx_z1 to Tx_z5 during a run has no effect
+                    ' until the next start.
+                    Lb_z_S.Text = CUInt(Tx_z1.Text)
+                    Lb_z_N.Text = CUInt(Tx_z2.Text)
+                    Lb_z_L.Text = CUInt(Tx_z3.Text)
+                    Lb_z_H1.Text = CUInt(Tx_z4.Text)
+                    Lb_z_H2.Text = CUInt(Tx_z5.Text)
                     Lb_z_Data.Text = "N"
                     Lb_z_time1.Text = 0          '自動運転画面 色変換カウンタ
                     ' A run begins at low stage c going forward, so the first cycle skips stages a
@@ -769,19 +771,20 @@ Public Class Form1
 
     Private Sub SerialPort1_DataReceived(sender As Object, e As SerialDataReceivedEventArgs) Handles SerialPort1.DataReceived
 
-        ' DataReceived runs on a secondary thread, so each byte goes to Rx_Main through Me.Invoke,
-        ' because Rx_Main touches controls. Bytes are handled one at a time, so several status
-        ' bytes in one read are each acted on. Exceptions, such as Invoke failing while the form
-        ' closes, are dropped. When BytesToRead is 0 the array is empty and the loop does nothing.
+        ' DataReceived runs on a secondary thread, so each byte goes to Rx_Main through
+        ' Me.BeginInvoke, because Rx_Main touches controls. Bytes are handled one at a time, so
+        ' several status bytes in one read are each acted on. Exceptions, such as BeginInvoke
+        ' failing while the form closes, are dropped. When BytesToRead is 0 the array is empty and
+        ' the loop does nothing.
         Dim d_Act As MyDelegate = AddressOf Rx_Main                 ' 1バイトの返信確認
         Dim nBytesAvailable As Integer = SerialPort1.BytesToRead
         Dim data(nBytesAvailable - 1) As Byte
         Try
             SerialPort1.Read(data, 0, nBytesAvailable)              ' データの個数を読み込む
             For i As Integer = 0 To data.Length - 1                 ' 受信したデータを処理する
-                ' Invoke waits for the UI thread, so bytes are processed in the order they
-                ' arrived.
-                Me.Invoke(d_Act, data(i))
+                ' BeginInvoke queues each byte for the UI thread without waiting for it, so a
+                ' Close on the UI thread cannot wait on this thread; bytes keep their order.
+                Me.BeginInvoke(d_Act, data(i))
             Next
         Catch ex As Exception
 
