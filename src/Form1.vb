@@ -41,7 +41,7 @@ Public Class Form1
                 BT_POW.Image = System.Drawing.Image.FromFile(Application.StartupPath & "/images/power_off.gif")
                 Try
                     SerialPort1.Close()      ' COMポート切断
-                    ' STOP1 and STOP2 run after Close, so the TX_Data call inside STOP2 sends
+                    ' STOP1 and STOP2 run after Close, so the Tx_Data call inside STOP2 sends
                     ' nothing. If Close throws, both calls are skipped.
                     STOP1()
                     STOP2()
@@ -340,7 +340,7 @@ Public Class Form1
         Timer2.Enabled = False   ' 自動運転 OFF
         Timer1.Enabled = True    ' 手動 ON
         Lb_z_Data2.Text = 0
-        TX_Data()
+        Tx_Data()
         Pb_1.BackColor = Color.FromArgb(255, 210, 210)
         Pb_2.BackColor = Color.FromArgb(255, 210, 210)
         Pb_3.BackColor = Color.FromArgb(255, 210, 210)
@@ -402,7 +402,7 @@ Public Class Form1
                 ' Timer1 then resumes. A run could only start after STOP1 left TBar1 at 0, so
                 ' those frames carry power 0, with the direction the last stage set.
                 Lb_z_Data2.Text = 0
-                TX_Data()
+                Tx_Data()
                 Pb_1.BackColor = Color.FromArgb(255, 210, 210)
                 Pb_2.BackColor = Color.FromArgb(255, 210, 210)
                 Pb_3.BackColor = Color.FromArgb(255, 210, 210)
@@ -468,8 +468,8 @@ Public Class Form1
             Pb_4.BackColor = Color.FromArgb(255, 210, 210)
             Pb_5.BackColor = Color.FromArgb(255, 210, 210)
             Lb_z_Data2.Text = 0
-            TX_Data()                     ' PB送信
-            ' The stop, idle and reverse-idle stages call TX_Data before testing for zero. Even a
+            Tx_Data()                     ' PB送信
+            ' The stop, idle and reverse-idle stages call Tx_Data before testing for zero. Even a
             ' zero-length stage therefore sends its value once, and the reset to "N" lets the next
             ' stage send as well.
             If Lb_z_S.Text = 0 Then
@@ -501,7 +501,7 @@ Public Class Form1
             ' run apply from the next stage. Durations, by contrast, were copied when the run
             ' started.
             Lb_z_Data2.Text = Tx_s2.Text
-            TX_Data()   '前進
+            Tx_Data()   '前進
             If Lb_z_N.Text = 0 Then
                 Lb_z2.Text = "c"
                 Lb_z_Data.Text = "N"      ' 0のとき 0,0 つながり
@@ -532,7 +532,7 @@ Public Class Form1
                 T = T + 1
                 Lb_z_time1.Text = T
                 Lb_z_Data2.Text = Tx_s3.Text
-                TX_Data()
+                Tx_Data()
                 If Lb_z_L.Text = T Then
                     Lb_z2.Text = "d"
                     Lb_z_time1.Text = 0
@@ -554,7 +554,7 @@ Public Class Form1
                 T = T + 1
                 Lb_z_time1.Text = T
                 Lb_z_Data2.Text = Tx_s4.Text      ' PB
-                TX_Data()
+                Tx_Data()
                 If Lb_z_H1.Text = T Then
                     Lb_z2.Text = "e"
                     Lb_z_time1.Text = 0
@@ -576,7 +576,7 @@ Public Class Form1
                 T = T + 1
                 Lb_z_time1.Text = T
                 Lb_z_Data2.Text = Tx_s3.Text      ' PB
-                TX_Data()
+                Tx_Data()
                 If Lb_z_L.Text = T Then
                     Lb_z2.Text = "f"
                     Lb_z_time1.Text = 0
@@ -592,7 +592,7 @@ Public Class Form1
             Pb_4.BackColor = Color.FromArgb(255, 210, 210)
             Pb_5.BackColor = Color.FromArgb(255, 210, 210)
             Lb_z_Data2.Text = Tx_s2.Text
-            TX_Data()
+            Tx_Data()
             If Lb_z_N.Text = 0 Then
                 Lb_z2.Text = "g"
                 Lb_z_Data.Text = "N"      ' 0のときのデータの再セット
@@ -614,7 +614,7 @@ Public Class Form1
             Pb_4.BackColor = Color.FromArgb(255, 210, 210)
             Pb_5.BackColor = Color.FromArgb(255, 210, 210)
             Lb_z_Data2.Text = 0
-            TX_Data()
+            Tx_Data()
             If Lb_z_S.Text = 0 Then
                 Lb_z2.Text = "h"
                 Lb_z_Data.Text = "N"      ' 0のときのデータの再セット
@@ -639,7 +639,7 @@ Public Class Form1
             Pb_R.BackColor = Color.Blue
             D2_0.Text = 1
             Lb_z_Data2.Text = Tx_s2.Text
-            TX_Data() '後退
+            Tx_Data() '後退
             If Lb_z_N.Text = 0 Then
                 Lb_z2.Text = "i"
                 Lb_z_Data.Text = "N"      ' 0のときのデータの再セット
@@ -667,7 +667,7 @@ Public Class Form1
                 T = T + 1
                 Lb_z_time1.Text = T
                 Lb_z_Data2.Text = Tx_s3.Text
-                TX_Data()
+                Tx_Data()
                 If Lb_z_L.Text = T Then
                     Lb_z2.Text = "j"
                     Lb_z_time1.Text = 0
@@ -689,7 +689,7 @@ Public Class Form1
                 T = T + 1
                 Lb_z_time1.Text = T
                 Lb_z_Data2.Text = Tx_s4.Text
-                TX_Data()
+                Tx_Data()
                 If Lb_z_H2.Text = T Then
                     Lb_z2.Text = "k"
                     Lb_z_time1.Text = 0
@@ -711,7 +711,7 @@ Public Class Form1
                 T = T + 1
                 Lb_z_time1.Text = T
                 Lb_z_Data2.Text = Tx_s3.Text
-                TX_Data()
+                Tx_Data()
                 If Lb_z_L.Text = T Then
                     Lb_z2.Text = "l"
                     Lb_z_time1.Text = 0
@@ -743,7 +743,7 @@ Public Class Form1
             Pb_4.BackColor = Color.FromArgb(255, 210, 210)
             Pb_5.BackColor = Color.FromArgb(255, 210, 210)
             Lb_z_Data2.Text = Tx_s2.Text
-            TX_Data()
+            Tx_Data()
             ' The counter TextBox2 is raised only when stage m ends, so once per full cycle.
             If Lb_z_N.Text = 0 Then
                 Lb_z2.Text = "a"
