@@ -18,7 +18,7 @@ Public Class Form1
         If SerialPort1.IsOpen = False Then
             ' シリアルポートを開く
             SerialPort1.PortName = Lb_com3.Text              ' 選択したポートに設定
-            SerialPort1.BaudRate = "9600"                    ' 「9600bps」に設定
+            SerialPort1.BaudRate = 9600                      ' 「9600bps」に設定
             SerialPort1.Parity = Parity.None                 ' 「パリティビットなし」に設定
             ' The handshake timer and its counter are primed before Open so counting starts from
             ' 0. The Catch turns Timer3 off again if Open fails.
@@ -63,7 +63,7 @@ Public Class Form1
     Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer1.Tick
 
         'パワーコントロール REF
-        Dim D_REF As Byte = TBar1.Value.ToString
+        Dim D_REF As Byte = TBar1.Value
         Me.TextBox1.Text = D_REF
 
         '往復運転スイッチ
@@ -81,9 +81,7 @@ Public Class Form1
             Try
                 SerialPort1.Parity = Parity.None
                 Dim TxMsg() As Byte = {&HFA, D_REF, D2}
-                Dim offset As Integer = 0
-                Dim length As Integer = TxMsg.Length
-                SerialPort1.Write(TxMsg, offset, length)
+                SerialPort1.Write(TxMsg, 0, TxMsg.Length)
             Catch ex As Exception
                 ' A failed write is dropped, and the next tick sends a fresh frame.
                 Exit Sub
@@ -107,9 +105,7 @@ Public Class Form1
             Try
                 SerialPort1.Parity = Parity.None
                 Dim TxMsg() As Byte = {&HFB}
-                Dim offset As Integer = 0
-                Dim length As Integer = TxMsg.Length
-                SerialPort1.Write(TxMsg, offset, length)
+                SerialPort1.Write(TxMsg, 0, TxMsg.Length)
             Catch ex As Exception
                 ' A failed write ends only this tick. Counting goes on, so the tick-20 timeout
                 ' still closes the port.
@@ -439,9 +435,7 @@ Public Class Form1
 
                     SerialPort1.Parity = Parity.None
                     Dim TxMsg() As Byte = {&HFA, D_REF2, D2}
-                    Dim offset As Integer = 0
-                    Dim length As Integer = TxMsg.Length
-                    SerialPort1.Write(TxMsg, offset, length)
+                    SerialPort1.Write(TxMsg, 0, TxMsg.Length)
                 Catch ex As Exception
                     Exit Sub
                 End Try
@@ -867,7 +861,7 @@ Public Class Form1
 
         For Each sp2 As String In My.Computer.Ports.SerialPortNames
             Lb_com2.Text = sp2
-            N((ci)) = Lb_com2.Text
+            N(ci) = Lb_com2.Text
             ci = ci + 1
         Next
 
@@ -882,7 +876,7 @@ Public Class Form1
         Else
             ListBox1.Items.Clear()
             For i As Integer = 0 To (ci - 1)
-                ListBox1.Items.Add(N((i)))
+                ListBox1.Items.Add(N(i))
             Next
         End If
     End Sub
@@ -892,9 +886,8 @@ Public Class Form1
         ' Lb_com3 keeps the chosen name for BT_POW. Lb_com is refreshed only while the port is
         ' closed, so it keeps naming the open port.
         Lb_com3.Text = ListBox1.Text
-        Dim K As String = Lb_com3.Text
         If SerialPort1.IsOpen = False Then
-            Lb_com.Text = "接続先 : " & K
+            Lb_com.Text = "接続先 : " & Lb_com3.Text
         End If
     End Sub
 
@@ -904,7 +897,7 @@ Public Class Form1
 
         For Each sp2 As String In My.Computer.Ports.SerialPortNames
             Lb_com2.Text = sp2
-            N((ci)) = Lb_com2.Text
+            N(ci) = Lb_com2.Text
             ci = ci + 1
         Next
 
