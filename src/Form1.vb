@@ -906,7 +906,7 @@ Public Class Form1
     End Sub
 
     ''' <summary>
-    ''' The signature matches Rx_Main so it can be passed to Me.Invoke.
+    ''' The signature matches Rx_Main so it can be passed to Me.BeginInvoke.
     ''' </summary>
     Delegate Sub MyDelegate(ByVal RxData As Integer)
 
